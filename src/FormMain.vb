@@ -374,17 +374,15 @@ Public Class FormMain
         commPort.Write(Cmd & Chr(13))
 
         idx = ReadUntil(buffer, bterm, TimeOut)
-        ' Returning here leaves TimerStatus disabled. TimerStatus_Tick re-enables it itself; other
-        ' callers do not.
+        ' The designer leaves TimerStatus disabled, so the first command sent here, normally
+        ' "echo 0" at load, is what starts status polling, whether a reply came or not.
+        Me.TimerStatus.Enabled = True
         If idx < 0 Then Return ""
 
         For idx2 = 0 To idx
             fresp = fresp & Chr(buffer(idx2))
         Next
 
-        ' The designer leaves TimerStatus disabled, so the first reply read here, normally to
-        ' "echo 0" at load, is what starts status polling.
-        Me.TimerStatus.Enabled = True
         Return fresp
 
     End Function
@@ -433,10 +431,10 @@ Public Class FormMain
                     If buffer(bufCnt) = term(respLen) Then
                         respLen = respLen + 1
                         If term(respLen) = 0 Then
-                            ' term.Length is 5 here, so this returns bufCnt - 3, the index of the
-                            ' "R" that starts "RDY". Example: "AB" then "RDY"+CR puts CR at index
-                            ' 5 and returns 2.
-                            ReadUntil = (bufCnt - term.Length) + 2
+                            ' term.Length is 5 here, so this returns bufCnt - 4, the index of the
+                            ' last character before "RDY". Example: "AB" then "RDY"+CR puts CR at
+                            ' index 5 and returns 1.
+                            ReadUntil = (bufCnt - term.Length) + 1
                             Exit Function
                         End If
                     Else

@@ -291,11 +291,12 @@ Public Class FormMain
         Static connected As Boolean = False
         Dim resp As String
 
-        ' Only the first seven characters are compared. The 1 s timeout keeps a silent port from
-        ' blocking the form for the default 3 s.
-        resp = Mid(SendCommand("V", 1000), 1, 7)
+        ' The reply is looked through for "Ventana": a switcher that came on after the load still
+        ' echoes, so "V" and CR come first, until it is told "echo 0" below. The 1 s timeout keeps
+        ' a silent port from blocking the form for the default 3 s.
+        resp = SendCommand("V", 1000)
 
-        If resp = "Ventana" Then
+        If InStr(resp, "Ventana") > 0 Then
             Me.TimerStatus.Enabled = False
             ' connected is Static and survives between ticks. Once connected, later good polls
             ' only re-arm the timer; routing is re-read and channel buttons enabled only on the
@@ -413,7 +414,7 @@ Public Class FormMain
 
     ''' <summary>
     ''' Reads one byte per call until term is matched up to its first 0 byte, timeout ms pass or
-    ''' buffer is full. Returns the index SendCommand copies up to.
+    ''' buffer is full. Returns the index SendCommand copies up to, or -1 when term was not read.
     ''' </summary>
     Private Function ReadUntil(ByRef buffer() As Byte, ByVal term() As Byte, ByVal timeout As Integer) As Integer
         Dim termCnt As Integer
@@ -452,13 +453,13 @@ Public Class FormMain
             ' gives 1000 + 250 = 1250.
             termCnt = Now.Subtract(stTime).Milliseconds + (Now.Subtract(stTime).Seconds * 1000)
         End While
-        ' On timeout or a full buffer the result is bufCnt - 5. Fewer than five bytes read gives a
-        ' negative value, and SendCommand then returns "".
+        ' On timeout or a full buffer no terminator was read, so the result is -1, and SendCommand
+        ' then returns "".
         If termCnt > timeout Then
-            ReadUntil = bufCnt - term.Length
+            ReadUntil = -1
             Exit Function
         Else
-            ReadUntil = bufCnt - term.Length
+            ReadUntil = -1
             Exit Function
         End If
     End Function

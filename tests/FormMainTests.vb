@@ -101,7 +101,17 @@ Public Class FormMainTests
 
     <Fact>
     Public Sub Status_FollowsTheCable()
-        Dim form As FormMain = OpenConnected()
+        ' A switcher that comes on after the start still echoes: it never got "echo 0".
+        Using line As New Ports.SerialPort("COM1") With {.ReadTimeout = 10000}
+            line.Open()
+            line.Write("V" & vbCr)
+            line.ReadTo("RDY" & vbCr)
+        End Using
+        PullCable()
+        Dim form As FormMain = Open()
+        WaitFor(Function() form.LabelCurrentStatus.Text = "Disconnected", "Disconnected")
+        PullCable()
+        WaitFor(Function() form.LabelCurrentStatus.Text = "Connected", "Connected")
 
         PullCable()
         WaitFor(Function() form.LabelCurrentStatus.Text = "Disconnected", "Disconnected")

@@ -195,10 +195,12 @@ Public Class FormMainTests
 
     ''' <summary>
     ''' Pulls the stand-in's cable, or puts it back. Only once it has answered: SIGUSR1 would end
-    ''' it before it listens for it.
+    ''' it before it listens for it. The stand-in toggles on a thread of its own, so this waits a
+    ''' little for it.
     ''' </summary>
     Private Sub PullCable()
         Process.Start("pkill", "-USR1 -P " & socat.Id).WaitForExit()
+        Thread.Sleep(500)
     End Sub
 
     ''' <summary>

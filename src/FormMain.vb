@@ -44,7 +44,7 @@ Public Class FormMain
 
         ' CurDir is the working directory, not necessarily the executable's folder.
         fullName = CurDir() & "\vidgui.ini"
-        ini = New IniFile(CurDir() & "\vidgui.ini")
+        ini = New IniFile(fullName)
 
         Try
             ' FileLen throws FileNotFoundException for a missing file, and only that case writes
@@ -389,12 +389,11 @@ Public Class FormMain
     End Function
     Private Sub GetVideoSwitchState()
         Dim resp As String
-        Dim temp As String = ""
         Dim idx As Integer
 
         resp = SendCommand("G")
 
-        For idx = 0 To 7
+        For idx = 0 To MaxDestinations - 1
             ' Each output takes 14 characters of the "G" reply, with its source number in
             ' characters 12 and 13 of that record; output 2 reads Mid(resp, 40, 2). Val gives 0
             ' for an empty or non-numeric field, so a missing reply shows source 0 everywhere. The

@@ -416,21 +416,21 @@ Public Class FormMain
     ''' buffer is full. Returns the index SendCommand copies up to, or -1 when term was not read.
     ''' </summary>
     Private Function ReadUntil(ByRef buffer() As Byte, ByVal term() As Byte, ByVal timeout As Integer) As Integer
-        Dim termCnt As Integer
+        Dim elapsedMs As Integer
         Dim bufCnt As Integer
-        Dim respLen As Integer
+        Dim termIdx As Integer
         Dim stTime As Date = Now
 
         bufCnt = 0
-        respLen = 0
-        termCnt = 0
-        While (termCnt < timeout And bufCnt < buffer.Length)
+        termIdx = 0
+        elapsedMs = 0
+        While (elapsedMs < timeout And bufCnt < buffer.Length)
             Try
                 If commPort.Read(1) > 0 Then
                     buffer(bufCnt) = commPort.InputStream(0)
-                    If buffer(bufCnt) = term(respLen) Then
-                        respLen = respLen + 1
-                        If term(respLen) = 0 Then
+                    If buffer(bufCnt) = term(termIdx) Then
+                        termIdx = termIdx + 1
+                        If term(termIdx) = 0 Then
                             ' term.Length is 5 here, so this returns bufCnt - 4, the index of the
                             ' last character before "RDY". Example: "AB" then "RDY"+CR puts CR at
                             ' index 5 and returns 1.
@@ -438,7 +438,7 @@ Public Class FormMain
                             Exit Function
                         End If
                     Else
-                        respLen = 0
+                        termIdx = 0
                     End If
                     bufCnt = bufCnt + 1
                 End If
@@ -450,11 +450,11 @@ Public Class FormMain
             End Try
             ' Elapsed milliseconds built from the Seconds and Milliseconds parts, e.g. 1.25 s
             ' gives 1000 + 250 = 1250.
-            termCnt = Now.Subtract(stTime).Milliseconds + (Now.Subtract(stTime).Seconds * 1000)
+            elapsedMs = Now.Subtract(stTime).Milliseconds + (Now.Subtract(stTime).Seconds * 1000)
         End While
         ' On timeout or a full buffer no terminator was read, so the result is -1, and SendCommand
         ' then returns "".
-        If termCnt > timeout Then
+        If elapsedMs > timeout Then
             ReadUntil = -1
             Exit Function
         Else

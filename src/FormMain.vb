@@ -454,12 +454,6 @@ Public Class FormMain
         End While
         ' On timeout or a full buffer no terminator was read, so the result is -1, and SendCommand
         ' then returns "".
-        If elapsedMs > timeout Then
-            ReadUntil = -1
-            Exit Function
-        Else
-            ReadUntil = -1
-            Exit Function
-        End If
+        ReadUntil = -1
     End Function
 End Class
